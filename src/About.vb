@@ -54,7 +54,7 @@ Public Class About
 	''' </summary>
 	Private Sub Help_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 		If e.KeyCode = Keys.F1 Then
-            System.Diagnostics.Process.Start("explorer.exe", Form1.dirGR1)
+            System.Diagnostics.Process.Start("explorer.exe", """" & Form1.dirGR1 & """")
 		End If
 		If e.KeyCode = Keys.F2 Then
 			' An empty settings file leaves no current nickname, and the restart makes the program
