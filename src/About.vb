@@ -44,8 +44,10 @@ Public Class About
 			End If
 
 			' The program closes whether or not the delete succeeded, as both messages tell the
-			' user.
-			Form1.Close()
+			' user. The main form is closed once this dialog has ended, as no form closes while a
+			' modal dialog is open.
+			Form1.BeginInvoke(New MethodInvoker(AddressOf Form1.Close))
+			Me.Close()
 		End If
 	End Sub
 
