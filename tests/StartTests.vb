@@ -47,8 +47,9 @@ Public Class StartTests
     <Fact>
     Sub RunningClientIsKeptOnNoAndEndedOnYes()
         NewAppData("1", "Bob")
-        Process.Start("sh", "-c ""'" & Under("GameRanger", "GameRanger.exe") & "' &""")
-        Assert.True(Eventually(Function() Clients().Length > 0))
+        ' Nothing looks at the stand-in before it has become GameRanger: Mono keeps the name it
+        ' first read for a process, and before the exec that is the shell's.
+        Process.Start("sh", "-c ""'" & Under("GameRanger", "GameRanger.exe") & "' & sleep 1""").WaitForExit()
         Dim refused As New Form1()
         Answer("No")
         refused.Show()
