@@ -26,17 +26,18 @@ Public Class Form1
 
     'these are the actions that are executed when the form is loaded
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Me.Close returns normally, so the steps after a check that closes the form still run.
+        ' Me.Close returns normally, so each step after a check that may close the form runs only
+        ' while the form is not disposed.
         CheckForSelf()
-        CheckForGR()
+        If Not IsDisposed Then CheckForGR()
         ' The client is closed before any file work, since the steps that follow may move its
         ' settings file.
-        KillRunningGR()
+        If Not IsDisposed Then KillRunningGR()
         ' This must come before PopulateList, because DirectoryInfo.GetFiles throws when dirAS2
         ' does not exist.
-        CreateFiles()
-        CheckForNewAcct()
-        PopulateList()
+        If Not IsDisposed Then CreateFiles()
+        If Not IsDisposed Then CheckForNewAcct()
+        If Not IsDisposed Then PopulateList()
     End Sub
 
     'code executed when the log out button is clicked
@@ -142,6 +143,12 @@ Public Class Form1
         If Not newName = "" Then
             Me.Cursor = Cursors.WaitCursor
             LogOutCurAcct()
+            ' A failed log-out leaves fileCUR and its nickname in place; writing the new name would
+            ' give the old account's settings to the new one.
+            If File.Exists(fileCUR) AndAlso Not ReadSingleLineFile(fileINI) = "" Then
+                Me.Cursor = Cursors.Default
+                Return
+            End If
             ' The nickname is written while no settings file exists. If the client never creates
             ' fileCUR, CurAcctIsNew clears this name on the next start.
             WriteOverFile(fileINI, newName)
