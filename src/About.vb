@@ -59,7 +59,7 @@ Public Class About
             System.Diagnostics.Process.Start("explorer.exe", """" & Form1.dirGR1 & """")
 		End If
 		If e.KeyCode = Keys.F2 Then
-			' An empty settings file leaves no current nickname, and the restart makes the program
+			' An empty fileINI leaves no current nickname, and the restart makes the program
 			' load from it again.
 			Form1.WriteOverFile(Form1.fileINI, "")
             MessageBox.Show("Current account nickname cleared. This application will now restart.", Form1.strMsgTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -112,7 +112,7 @@ Public Class Form1
                 ' the suffix has 12, so Remove(3, 12) leaves "Bob".
                 selName = selName.Remove(selName.Length - strLoggedIn.Length, strLoggedIn.Length)
             End If
-            If MessageBox.Show("Are you sure you wish to delete " + selName + "?", "" + strMsgTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            If MessageBox.Show("Are you sure you wish to delete " + selName + "?", strMsgTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 Me.Cursor = Cursors.WaitCursor
                 ' This tests ListBox1.Text rather than selName, because selName has already lost
                 ' its suffix.
@@ -420,7 +420,7 @@ Public Class Form1
                     dupeName = True
                 End If
                 If dupeName Then
-                    MessageBox.Show("There is already an account with this nickname.", "" + strMsgTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("There is already an account with this nickname.", strMsgTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ' The dialog asks again, recursively, until the name is unique or the user
                     ' cancels.
                     acctName = EditNameDialog(dialogText, acctName)
